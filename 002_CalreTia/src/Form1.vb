@@ -253,7 +253,9 @@ Public Class Form1
         ' ignores sender and e, so Nothing is accepted.
         Timer1_Tick(Nothing, Nothing)
 
-        Pbox1.Select()
+        ' Select activates only a selectable control, as on Windows; Mono would give a picture
+        ' box the focus and take it from the box being typed in.
+        If Pbox1.CanSelect Then Pbox1.Select()
 
     End Sub
 

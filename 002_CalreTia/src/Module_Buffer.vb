@@ -100,7 +100,7 @@ Public Class DataArray
         Dialog.DefaultExt = ".csv"
         Dialog.AddExtension = True
         Dialog.FileName = "Buffer_" & DateTime.Now.ToString("yyyy_MM_dd_HH_mm_ss")
-        Dialog.Filter = "Buffer file (*.csv)|*csv"
+        Dialog.Filter = "Buffer file (*.csv)|*.csv"
 
         ' Create if doesn't exist
         Directory.CreateDirectory(Dialog.InitialDirectory)

@@ -336,15 +336,20 @@ Module Module_SaveLoad
 
 #Region "Delete Files"
 
+    ''' <summary>
+    ''' Deletes permanently, without dialogs: Mono's DeleteFile with UI options looks for a folder.
+    ''' </summary>
     Friend Sub File_Kill(ByVal filename As String)
         If My.Computer.FileSystem.FileExists(filename) Then _
-            My.Computer.FileSystem.DeleteFile(filename, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
+            My.Computer.FileSystem.DeleteFile(filename)
     End Sub
 
     Friend Function RemoveExtension(ByVal str As String) As String
         On Error Resume Next
         ' On an error the function returns Nothing instead of raising.
-        RemoveExtension = IO.Path.GetDirectoryName(str) & "\" & IO.Path.GetFileNameWithoutExtension(str)
+        ' Path.Combine joins with the system's separator: the image encoders of Mono take the name
+        ' as it is, and a backslash there would become part of the file name.
+        RemoveExtension = IO.Path.Combine(IO.Path.GetDirectoryName(str), IO.Path.GetFileNameWithoutExtension(str))
     End Function
 
 #End Region

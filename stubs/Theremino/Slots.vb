@@ -7,7 +7,7 @@ Imports System.IO.MemoryMappedFiles
 
 Namespace Global.Theremino
 
-    Public Module Slots
+    Friend Module Slots
 
         ' The slot boxes accept 0 to 999, and "Read true XYZ" also reads the next slot.
         Private Const SlotCount As Integer = 1001
@@ -32,7 +32,7 @@ Namespace Global.Theremino
 
     End Module
 
-    Public Module Platform
+    Friend Module Platform
 
         Public ReadOnly Property OperatingSystemIsWindows As Boolean
             Get

@@ -27,23 +27,42 @@ Public Class SlotTests
     End Sub
 
     <Fact>
-    Public Sub RestartSlotAbove500_RestartsTheDrawingOnce_AndReArmsAt500OrBelow()
-        Slots.WriteSlot(108, 0)
-        Ui(Sub(f) f.txt_SlotRestart.Text = "108")
-        Ui(Sub(f) DataArray1.AddElement(1, 2, 0, 5))
-        Slots.WriteSlot(108, 501)
-        Assert.True(WaitFor(Function() DataArray1.GetNumEntries() = 0))
+    Public Sub SlotsWrittenByAnotherProcess_BecomeOneSampleAChange_AndTheRestartSlotRestartsOnceUntilItDrops()
+        For Each Slot As Integer In {201, 203, 205, 208}
+            Slots.WriteSlot(Slot, 0)
+        Next
+        Ui(Sub(f)
+               f.chk_TrueXYZ.Checked = False
+               f.txt_SlotX.Text = "201" : f.txt_SlotY.Text = "203" : f.txt_SlotZ.Text = "205" : f.txt_SlotRestart.Text = "208"
+           End Sub)
+        Threading.Thread.Sleep(50)
+        Ui(Sub(f) DataArray1.Flush())
 
-        Ui(Sub(f) DataArray1.AddElement(1, 2, 0, 5))
+        Dim Writer As New Process()
+        Writer.StartInfo = New ProcessStartInfo("mono", "SlotWriter.exe") With {.UseShellExecute = False, .RedirectStandardInput = True}
+        Writer.Start()
+        Dim Send = Sub(Line As String) Writer.StandardInput.WriteLine(Line)
+
+        Send("201=12.5 203=40 205=0.25")
+        Assert.True(WaitFor(Function() DataArray1.GetNumEntries() = 1))
+        Send("201=13.5")
+        Assert.True(WaitFor(Function() DataArray1.GetNumEntries() = 2))
+        Threading.Thread.Sleep(100)
+        Assert.Equal(2, DataArray1.GetNumEntries())
+        Assert.Equal(New DataArray.DataSample(13.5, 40, 0.25, DataArray1.GetElement(1).t), DataArray1.GetElement(1))
+
+        Send("208=501")
+        Assert.True(WaitFor(Function() DataArray1.GetNumEntries() = 0))
+        Send("201=14.5")
+        Assert.True(WaitFor(Function() DataArray1.GetNumEntries() = 1))
+        Send("208=500")
         Threading.Thread.Sleep(100)
         Assert.Equal(1, DataArray1.GetNumEntries())
-
-        Slots.WriteSlot(108, 500)
-        Threading.Thread.Sleep(100)
-        Assert.Equal(1, DataArray1.GetNumEntries())
-        Slots.WriteSlot(108, 900)
+        Send("208=900")
         Assert.True(WaitFor(Function() DataArray1.GetNumEntries() = 0))
-        Slots.WriteSlot(108, 0)
+
+        Writer.StandardInput.Close()
+        Assert.True(Writer.WaitForExit(5000))
     End Sub
 
 End Class

@@ -1,24 +1,24 @@
-Imports System.Globalization
 Imports System.Reflection
 Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Runs CalreTia's default Form1 with its own message loop, as the program does, and runs test code
-''' on that loop's thread, where the default instance lives.
+''' Runs the program's default Form1 with its own message loop, as the program does, and runs test
+''' code on that loop's thread, where the default instance lives. Each test project names the form's
+''' type AppForm and the program's My.MyProject AppMy, and holds BeforeStart.
 ''' </summary>
 Friend Module FormHost
 
-    Private Form As CalreTia.Form1
+    Private Form As AppForm
     Private UiThread As Thread
 
-    Friend Function Ui(Of T)(ByVal Action As Func(Of CalreTia.Form1, T)) As T
+    Friend Function Ui(Of T)(ByVal Action As Func(Of AppForm, T)) As T
         If Form Is Nothing OrElse Form.IsDisposed Then Start()
         Return CType(Form.Invoke(Action, Form), T)
     End Function
 
-    Friend Sub Ui(ByVal Action As Action(Of CalreTia.Form1))
+    Friend Sub Ui(ByVal Action As Action(Of AppForm))
         Ui(Function(f)
                Action(f)
                Return True
@@ -26,12 +26,10 @@ Friend Module FormHost
     End Sub
 
     Private Sub Start()
-        CalreTia.Module_SaveLoad.GCI = CultureInfo.InvariantCulture
-        ' A new process starts with no picture: the new form gets its own.
-        GetType(CalreTia.DrawBitmap).GetField("BmpW", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, 0)
+        BeforeStart()
         Dim Shown As New ManualResetEvent(False)
         UiThread = New Thread(Sub()
-                                  Form = CalreTia.My.MyProject.Forms.Form1
+                                  Form = AppMy.Forms.Form1
                                   AddHandler Form.Shown, Sub() Shown.Set()
                                   Application.Run(Form)
                               End Sub)
@@ -39,7 +37,7 @@ Friend Module FormHost
         UiThread.IsBackground = True
         UiThread.Start()
         Shown.WaitOne()
-        ' Lets the sampling thread take in what the slots already hold before a test starts.
+        ' Lets the program's timers and threads take their first turn before a test starts.
         Thread.Sleep(50)
     End Sub
 

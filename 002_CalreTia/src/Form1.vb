@@ -143,6 +143,10 @@ Public Class Form1
     Private Sub Pbox1_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Pbox1.MouseUp
         MousePressed = False
     End Sub
+    Private Sub Pbox1_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles Pbox1.MouseEnter
+        ' Under Mono the wheel goes to the focused control, so the picture takes the focus here.
+        Pbox1.Select()
+    End Sub
     Private Sub Pbox1_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles Pbox1.MouseLeave
         StatusLabel1.Text = ""
     End Sub
@@ -252,10 +256,6 @@ Public Class Form1
         ' Called directly to redraw at once instead of waiting for the next tick; the handler
         ' ignores sender and e, so Nothing is accepted.
         Timer1_Tick(Nothing, Nothing)
-
-        ' Select activates only a selectable control, as on Windows; Mono would give a picture
-        ' box the focus and take it from the box being typed in.
-        If Pbox1.CanSelect Then Pbox1.Select()
 
     End Sub
 

@@ -80,6 +80,10 @@ Public Class ViewTests
 
                Dim Xmm As Single = DrawBitmap.PixelXtoMM(200), Ymm As Single = DrawBitmap.PixelYtoMM(150)
                Dim Zoom As Single = DrawBitmap.PixelPerMM
+               ' Mono sends the wheel to the focused control; the pointer entering the picture focuses it.
+               f.txt_WireDiam.Focus()
+               Raise(f.Pbox1, "OnMouseEnter", EventArgs.Empty)
+               Assert.True(f.Pbox1.Focused)
                Raise(f.Pbox1, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 200, 150, 120))
                Assert.Equal(Zoom * 1.12, DrawBitmap.PixelPerMM, 2)
                Assert.Equal(Xmm, DrawBitmap.PixelXtoMM(200), 2)

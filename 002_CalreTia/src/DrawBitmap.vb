@@ -154,6 +154,11 @@ Module DrawBitmap
     ''' start pen is four times the wire width.
     ''' </summary>
     Friend Sub InitDrawingParams()
+        ' The old pens and brushes are released first, so repeated zooms do not pile up GDI handles.
+        If StartPen IsNot Nothing Then
+            StartPen.Dispose() : StartBrush.Dispose() : WirePen.Dispose() : WireBrush.Dispose()
+            NeedlePen.Dispose() : NeedleBrush.Dispose() : SelectionPen.Dispose() : SelectionBrush.Dispose()
+        End If
         StartPen = New Pen(StartColor, 4 * WireDiam * PixelPerMM)
         StartBrush = New SolidBrush(StartColor)
         WirePen = New Pen(WireColor, WireDiam * PixelPerMM)
@@ -175,9 +180,12 @@ Module DrawBitmap
         If pbox.ClientSize.Width < 1 Or pbox.ClientSize.Height < 1 Then Exit Sub
         BmpW = pbox.ClientSize.Width
         BmpH = pbox.ClientSize.Height
+        ' The previous bitmap and its graphics are released once the picture shows the new one.
+        Dim OldBMP As Bitmap = BMP, OldGFX As Graphics = GFX
         BMP = New Bitmap(BmpW, BmpH)
         Form1.Pbox1.Image = BMP
         GFX = Graphics.FromImage(Form1.Pbox1.Image)
+        If OldGFX IsNot Nothing Then OldGFX.Dispose() : OldBMP.Dispose()
         GFX.SmoothingMode = SmoothingMode.AntiAlias
         GFX.Clear(BackColor)
     End Sub
@@ -288,8 +296,8 @@ Module DrawBitmap
         Dim diamn As Single = NeedleDiam * PixelPerMM
         Dim xrn As Single = diamn / 2
 
-        ' -99999 marks that there is no previous point yet, so the first sample only seeds X1 and
-        ' Y1.
+        ' -99999 marks that there is no previous point yet, so the first sample only seeds X1, Y1
+        ' and T1.
         X1 = -99999
         Y1 = -99999
         Zangle = -99999
@@ -325,12 +333,12 @@ Module DrawBitmap
                         GFX.FillEllipse(NeedleBrush, x - xrn, y - xrn, diamn, diamn)
                     End If
                 End If
-                T1 = t
             End If
 
             ' store the previous data
             X1 = x
             Y1 = y
+            T1 = t
             Zangle = Zangle1
         Next
 

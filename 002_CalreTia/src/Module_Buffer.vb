@@ -151,26 +151,28 @@ Public Class DataArray
     Friend Sub LoadBufferFrom(ByVal filename As String)
         If My.Computer.FileSystem.FileExists(filename) Then
             Flush()
-            Dim r As StreamReader = File.OpenText(filename)
-            Dim i As Integer
-            Dim sArray() As String
-            For i = 0 To m_DataArray.Length - 1
-                If r.EndOfStream Then Exit For
-                sArray = r.ReadLine().Split(","c)
-                ' A line without exactly four fields keeps the old values at that index but is
-                ' still counted. Val gives 0 for non-numeric text.
-                If sArray.Length = 4 Then
-                    m_DataArray(i).x = CSng(Val(sArray(0)))
-                    m_DataArray(i).y = CSng(Val(sArray(1)))
-                    m_DataArray(i).z = CSng(Val(sArray(2)))
-                    m_DataArray(i).t = CLng(Val(sArray(3)))
-                End If
-            Next
-            r.Close()
-            ' After Exit For, i is the number of lines read. After a full loop it is the array
-            ' length, e.g. a 3-line file gives 3.
-            m_NumEntries = i
-            m_WriteIndex = i
+            ' Using closes the file also when a line fails to convert.
+            Using r As StreamReader = File.OpenText(filename)
+                Dim i As Integer
+                Dim sArray() As String
+                For i = 0 To m_DataArray.Length - 1
+                    If r.EndOfStream Then Exit For
+                    sArray = r.ReadLine().Split(","c)
+                    ' A line without exactly four fields keeps the old values at that index but is
+                    ' still counted. Val gives 0 for non-numeric text.
+                    If sArray.Length = 4 Then
+                        m_DataArray(i).x = CSng(Val(sArray(0)))
+                        m_DataArray(i).y = CSng(Val(sArray(1)))
+                        m_DataArray(i).z = CSng(Val(sArray(2)))
+                        m_DataArray(i).t = CLng(Val(sArray(3)))
+                    End If
+                Next
+                ' After Exit For, i is the number of lines read. After a full loop it is the array
+                ' length, e.g. a 3-line file gives 3, and the write index stays on the last slot,
+                ' as in AddElement.
+                m_NumEntries = i
+                SetWriteIndex(i)
+            End Using
         End If
     End Sub
 

@@ -174,7 +174,8 @@ Module Module_SaveLoad
                 SW.WriteLine(TabString("Form1_Left", rect.Left))
                 SW.WriteLine(TabString("Form1_Width", rect.Width))
                 SW.WriteLine(TabString("Form1_Height", rect.Height))
-                SW.WriteLine(TabString("Form1_WindowState", Form1.WindowState))
+                ' A minimized window is saved as normal, so the next start shows it.
+                SW.WriteLine(TabString("Form1_WindowState", If(Form1.WindowState = FormWindowState.Minimized, FormWindowState.Normal, Form1.WindowState)))
 
                 SW.WriteLine(TabString(""))
                 SW.WriteLine("===========================================")

@@ -26,7 +26,7 @@ Public Class BufferTests
         Assert.Equal(3, DataArray1.GetNumEntries())
         Assert.Equal(New DataArray.DataSample(33, -2.25, 3.125, 1100), DataArray1.GetElement(2))
         ' Samples more than 30 ms after the one before start a seam: a red start circle.
-        Dim X As Integer = CInt(DrawBitmap.MMtoPixelX(31.5)), Y As Integer = CInt(DrawBitmap.MMtoPixelY(40))
+        Dim X As Integer = CInt(DrawBitmap.MMtoPixelX(33)), Y As Integer = CInt(DrawBitmap.MMtoPixelY(-2.25))
         Assert.True(WaitFor(Function() Ui(Function(f) CType(f.Pbox1.Image, Bitmap).GetPixel(X, Y).ToArgb() = Color.Red.ToArgb())))
     End Sub
 
@@ -49,6 +49,12 @@ Public Class BufferTests
         Buffer.AddElement(4, 4, 0, 4)
         Assert.Equal(3, Buffer.GetNumEntries())
         Assert.Equal(New DataArray.DataSample(4, 4, 0, 4), Buffer.GetElement(2))
+
+        File.WriteAllLines(FileName, {"1, 1, 0, 1", "2, 2, 0, 2", "3, 3, 0, 3"})
+        Buffer.LoadBufferFrom(FileName)
+        Buffer.AddElement(5, 5, 0, 5)
+        Assert.Equal(3, Buffer.GetNumEntries())
+        Assert.Equal(New DataArray.DataSample(5, 5, 0, 5), Buffer.GetElement(2))
     End Sub
 
 End Class

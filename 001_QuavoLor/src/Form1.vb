@@ -61,6 +61,7 @@ Public Class Form1
             Exit Sub
         End If
         CodeBitmap = ScaleCode(Code, Val(txt_VerticalSize.Text), Math.Max(1, Val(txt_Resolution.Text)))
+        Code.Dispose()
         Pbox1.Image = CodeBitmap
         lbl_Status.Text = CodeBitmap.Width & " x " & CodeBitmap.Height & " pixels"
     End Sub

@@ -48,10 +48,10 @@ Module Module_Barcodes
             If QrVersion > 0 Then barcodeOptions.QrVersion = QrVersion
             Select Case QrErrorCorrection
                 Case 1 : barcodeOptions.ErrorCorrection = ZXing.QrCode.Internal.ErrorCorrectionLevel.L ' 7%
-                Case 2 : barcodeOptions.ErrorCorrection = ZXing.QrCode.Internal.ErrorCorrectionLevel.Q '25%
-                ' Numbers 1 to 4 pick L, Q, M, H in that order, so 2 is Q and 3 is M. Any other
+                Case 2 : barcodeOptions.ErrorCorrection = ZXing.QrCode.Internal.ErrorCorrectionLevel.M '15%
+                ' Numbers 1 to 4 pick L, M, Q, H, from the weakest to the strongest. Any other
                 ' number, including 0, keeps the library default.
-                Case 3 : barcodeOptions.ErrorCorrection = ZXing.QrCode.Internal.ErrorCorrectionLevel.M '15%
+                Case 3 : barcodeOptions.ErrorCorrection = ZXing.QrCode.Internal.ErrorCorrectionLevel.Q '25%
                 Case 4 : barcodeOptions.ErrorCorrection = ZXing.QrCode.Internal.ErrorCorrectionLevel.H '30%
             End Select
         End If
@@ -63,7 +63,10 @@ Module Module_Barcodes
         Try
             ' Any writer exception, such as letters given to a numeric format or a wrong digit
             ' count, returns Nothing instead of an image, so callers must check the result.
-            Return New Bitmap(BW.Write(txt))
+            ' The writer's own bitmap is released once it is copied.
+            Using Code As Bitmap = BW.Write(txt)
+                Return New Bitmap(Code)
+            End Using
         Catch
             Return Nothing
         End Try

@@ -161,8 +161,9 @@ Module Module_SaveLoad
                 f.WriteLine(TabString("Form1_Width", B.Width))
                 f.WriteLine(TabString("Form1_Height", B.Height))
                 ' WindowState goes through the Double overload, so it is stored as its number and
-                ' read back with Val_Int.
-                f.WriteLine(TabString("Form1_WindowState", Form1.WindowState))
+                ' read back with Val_Int. A minimized window is saved as normal, so the next start
+                ' shows it.
+                f.WriteLine(TabString("Form1_WindowState", If(Form1.WindowState = FormWindowState.Minimized, FormWindowState.Normal, Form1.WindowState)))
                 f.WriteLine(TabString(""))
                 f.WriteLine("===========================================")
                 f.WriteLine(TabString(" Vectorization and GCode"))

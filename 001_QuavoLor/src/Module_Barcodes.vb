@@ -46,11 +46,11 @@ Module Module_Barcodes
             ' A version of 0 or less is not passed, so the writer picks the smallest version that
             ' fits the text.
             If QrVersion > 0 Then barcodeOptions.QrVersion = QrVersion
+            ' Numbers 1 to 4 pick L, M, Q, H, from the weakest to the strongest. Any other
+            ' number, including 0, keeps the library default.
             Select Case QrErrorCorrection
                 Case 1 : barcodeOptions.ErrorCorrection = ZXing.QrCode.Internal.ErrorCorrectionLevel.L ' 7%
                 Case 2 : barcodeOptions.ErrorCorrection = ZXing.QrCode.Internal.ErrorCorrectionLevel.M '15%
-                ' Numbers 1 to 4 pick L, M, Q, H, from the weakest to the strongest. Any other
-                ' number, including 0, keeps the library default.
                 Case 3 : barcodeOptions.ErrorCorrection = ZXing.QrCode.Internal.ErrorCorrectionLevel.Q '25%
                 Case 4 : barcodeOptions.ErrorCorrection = ZXing.QrCode.Internal.ErrorCorrectionLevel.H '30%
             End Select
@@ -74,9 +74,9 @@ Module Module_Barcodes
     End Function
 
 
-    Friend Sub Codifier_SetType(ByVal DecodeTypes As String)
+    Friend Sub Codifier_SetType(ByVal CodeType As String)
         Dim Format As BarcodeFormat
-        Select Case DecodeTypes.Trim
+        Select Case CodeType.Trim
             Case "QR_CODE" : Format = BarcodeFormat.QR_CODE
             Case "AZTEC" : Format = BarcodeFormat.AZTEC
             Case "DATA_MATRIX" : Format = BarcodeFormat.DATA_MATRIX
@@ -126,7 +126,7 @@ Module Module_Barcodes
             ' Rotation, inverted colours and the slower search are enabled on every call, trading
             ' speed for finding codes in skewed or negative pictures.
             BR.AutoRotate = True
-            BR.TryInverted = True
+            BR.Options.TryInverted = True
             BR.Options.TryHarder = True
 
             Dim result As ZXing.Result = BR.Decode(bmp)

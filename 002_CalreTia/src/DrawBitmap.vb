@@ -138,7 +138,7 @@ Module DrawBitmap
         Return mm * PixelPerMM - StartX
     End Function
     Friend Function MMtoPixelY(ByVal mm As Single) As Single
-        Return CSng(BmpH - PixelPerMM * mm + StartY)
+        Return BmpH - PixelPerMM * mm + StartY
     End Function
 #End Region
 
@@ -203,7 +203,7 @@ Module DrawBitmap
     End Function
 
     Friend Sub DrawScale()
-        Dim x, y, w, h As Single, ix, iy As Integer
+        Dim x, y As Single, ix, iy As Integer
         ' The visible millimetre range. The bottom pixel row gives the smallest Y value because of
         ' the flip.
         Dim ix1 As Integer = CInt(Floor(PixelXtoMM(0)))
@@ -283,10 +283,10 @@ Module DrawBitmap
         GFX.Clear(BackColor)
         ' Draw scale
         DrawScale()
-        Dim X1, Y1, Zangle, Zangle1 As Single
+        Dim X1, Y1, Zangle1 As Single
         Dim T1 As Long
         ' Draw the graph
-        Dim x, y, Z, z_actual, z_previous As Single
+        Dim x, y, Z, z_actual As Single
         Dim t As Long
         Dim Sample, Sample_actual, Sample_previous As DataArray.DataSample
         Dim diam As Single = NeedleDiam * 2 * PixelPerMM
@@ -300,7 +300,6 @@ Module DrawBitmap
         ' and T1.
         X1 = -99999
         Y1 = -99999
-        Zangle = -99999
         T1 = 0
         For i As Integer = 0 To DataArray1.GetNumEntries - 1
             Sample = DataArray1.GetElement(i)
@@ -339,7 +338,6 @@ Module DrawBitmap
             X1 = x
             Y1 = y
             T1 = t
-            Zangle = Zangle1
         Next
 
         If SelectedIndex >= 0 Then
@@ -353,7 +351,6 @@ Module DrawBitmap
             Sample_previous = DataArray1.GetElement(SelectedIndex - 1)
             X1 = MMtoPixelX(Sample_previous.x)
             Y1 = MMtoPixelY(Sample_previous.y)
-            z_previous = 360 * (Sample_previous.z Mod 1)
 
             ' draw a piece of wire
             If IsNeedleUp(z_actual) Then

@@ -33,7 +33,7 @@ Module Module_SaveLoad
 
 #End Region
 
-#Region "Keep Form visible]"
+#Region "Keep Form visible"
 
     ''' <summary>
     ''' Only a form in the normal state is moved or resized.

@@ -10,7 +10,6 @@ Module SewInfo
         Dim distance, MinDistance As Double
         MinDistance = Double.MaxValue
         Dim Prev_x As Single = Single.MinValue
-        Dim Prev_y As Single
 
         'cerca il punto pìù vicino
         For i As Integer = 0 To DataArray1.GetNumEntries() - 1
@@ -23,7 +22,7 @@ Module SewInfo
                     Found_i = i
                 End If
             End If
-            Prev_x = d2.x : Prev_y = d2.y
+            Prev_x = d2.x
         Next
 
         'CONTROLLA RISULTATO
@@ -47,10 +46,6 @@ Module SewInfo
         ' previous sample and Angle2 from the selected one.
         Angle1 = 360.0F * (d2.z Mod 1)
         Angle2 = 360.0F * (d1.z Mod 1)
-
-        Dim NeedleUp, NeedleUpOld As Boolean
-        NeedleUp = DrawBitmap.IsNeedleUp(Angle1)
-        NeedleUpOld = DrawBitmap.IsNeedleUp(Angle2)
 
         ' Pitch is the straight-line distance between the two consecutive samples.
         Dim dist As Double = Math.Sqrt(Math.Pow(d1.x - d2.x, 2) + Math.Pow(d1.y - d2.y, 2))

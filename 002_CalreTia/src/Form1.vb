@@ -147,6 +147,10 @@ Public Class Form1
         ' Under Mono the wheel goes to the focused control, so the picture takes the focus here.
         Pbox1.Select()
     End Sub
+    Private Sub Pbox1_PreviewKeyDown(ByVal sender As Object, ByVal e As PreviewKeyDownEventArgs) Handles Pbox1.PreviewKeyDown
+        ' Left and Right step the selected stitch in Form1_KeyDown, so they must not move the focus.
+        If e.KeyCode = Keys.Left Or e.KeyCode = Keys.Right Then e.IsInputKey = True
+    End Sub
     Private Sub Pbox1_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles Pbox1.MouseLeave
         StatusLabel1.Text = ""
     End Sub

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports CalreTia
 
 Public Class ViewTests
@@ -96,7 +97,12 @@ Public Class ViewTests
                Assert.Equal(1, DrawBitmap.SelectedIndex)
                Assert.Equal("X = 23 mm  Y = 34 mm   Angles = 90°  180°  Pitch = 5 mm   DeltaTime = 20 ms  Time = 120 ms   Index = 1", f.StatusLabel1.Text)
 
-               Raise(f, "OnKeyDown", New KeyEventArgs(Keys.Right))
+               ' With the picture focused, Right comes in as the message loop hands it on: it is left
+               ' for the picture instead of moving the focus, and reaches the form through KeyPreview.
+               Dim KeyMessage As Message = Message.Create(f.Pbox1.Handle, &H100, New IntPtr(Keys.Right), IntPtr.Zero)
+               Assert.Equal(PreProcessControlState.MessageNeeded, f.Pbox1.PreProcessControlMessage(KeyMessage))
+               GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.Pbox1, {KeyMessage})
+               Assert.True(f.Pbox1.Focused)
                Assert.Equal(2, DrawBitmap.SelectedIndex)
                Raise(f, "OnKeyDown", New KeyEventArgs(Keys.Right))
                Assert.Equal(2, DrawBitmap.SelectedIndex)

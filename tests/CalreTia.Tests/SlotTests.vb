@@ -35,6 +35,9 @@ Public Class SlotTests
                f.chk_TrueXYZ.Checked = False
                f.txt_SlotX.Text = "201" : f.txt_SlotY.Text = "203" : f.txt_SlotZ.Text = "205" : f.txt_SlotRestart.Text = "208"
            End Sub)
+        ' Y and Z are set before the writer starts: the form reads the slots at any moment, so a line
+        ' that changes several slots may become more than one sample.
+        Slots.WriteSlot(203, 40) : Slots.WriteSlot(205, 0.25)
         Threading.Thread.Sleep(50)
         Ui(Sub(f) DataArray1.Flush())
 
@@ -43,7 +46,7 @@ Public Class SlotTests
         Writer.Start()
         Dim Send = Sub(Line As String) Writer.StandardInput.WriteLine(Line)
 
-        Send("201=12.5 203=40 205=0.25")
+        Send("201=12.5")
         Assert.True(WaitFor(Function() DataArray1.GetNumEntries() = 1))
         Send("201=13.5")
         Assert.True(WaitFor(Function() DataArray1.GetNumEntries() = 2))

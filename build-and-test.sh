@@ -3,6 +3,8 @@
 set -e
 cd "$(dirname "$0")"
 dotnet build All.slnx -c Release
-for t in tests/*/bin/Release/net48/*.Tests.dll; do
-  MONO_IOMAP=all xvfb-run -a mono "$(dirname "$t")/xunit.console.exe" "$t"
-done
+# One virtual display serves every assembly: a display started right after another is stopped can
+# lose its socket to the old server as that one exits.
+MONO_IOMAP=all xvfb-run -a sh -ec 'for t in tests/*/bin/Release/net48/*.Tests.dll; do
+  mono "$(dirname "$t")/xunit.console.exe" "$t"
+done'
